@@ -116,7 +116,7 @@ void CTHFlushCommands(int handle)
 {
     struct helper *helper = find(handle);
 
-    if (!helper)
+    if (!helper || !helper->queued)
         return;
     append(helper->memory, helper->queue, helper->queued);
     helper->queued = 0;
