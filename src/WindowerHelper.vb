@@ -5,6 +5,7 @@ Module WindowerHelper
     Declare Function CreateKeyboardHelper Lib "WindowerHelper.dll" (ByVal name As String) As Integer
     Declare Function CreateTextHelper Lib "WindowerHelper.dll" (ByVal name As String) As Integer
     Declare Sub DeleteKeyboardHelper Lib "WindowerHelper.dll" (ByVal handle As Integer)
+    Declare Sub DeleteTextHelper Lib "WindowerHelper.dll" (ByVal handle As Integer)
     Declare Sub CKHSendString Lib "WindowerHelper.dll" (ByVal handle As Integer, ByVal text As String)
     Declare Sub CTHCreateTextObject Lib "WindowerHelper.dll" (ByVal handle As Integer, ByVal name As String)
     Declare Sub CTHDeleteTextObject Lib "WindowerHelper.dll" (ByVal handle As Integer, ByVal name As String)

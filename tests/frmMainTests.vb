@@ -49,4 +49,13 @@ Public Class frmMainTests
     Public Sub SendTextArrivesAsTyped()
         Assert.EndsWith("WindowerMMFKeyboardHandler:" & vbLf & "  /echo Test\n" & vbLf, Host("cmdSendString"))
     End Sub
+
+    ' A helper that a closed form keeps holds one of the stub library's 16 slots until none is left.
+    <Fact>
+    Public Sub ClosingReleasesBothHelpers()
+        For i = 1 To 16
+            Host()
+        Next
+        Assert.Contains("  VB6Test ", Host("cmdCreateTextObject"))
+    End Sub
 End Class

@@ -15,6 +15,7 @@ static struct helper {
     struct windower_memory *memory;
     char *queue;
     size_t queued;
+    int text;
 } helpers[HELPERS];
 
 static struct helper *find(int handle)
@@ -24,7 +25,7 @@ static struct helper *find(int handle)
     return &helpers[handle - 1];
 }
 
-static int create(const char *name)
+static int create(const char *name, int text)
 {
     char path[256];
     int fd, i;
@@ -44,22 +45,27 @@ static int create(const char *name)
     if (memory == MAP_FAILED)
         return 0;
     helpers[i].memory = memory;
+    helpers[i].text = text;
     return i + 1;
 }
 
-int CreateKeyboardHelper(const char *name) { return create(name); }
-int CreateTextHelper(const char *name) { return create(name); }
+int CreateKeyboardHelper(const char *name) { return create(name, 0); }
+int CreateTextHelper(const char *name) { return create(name, 1); }
 
-void DeleteKeyboardHelper(int handle)
+/* Frees the helper that the handle names, when it is of the kind that the caller deletes. */
+static void delete(int handle, int text)
 {
     struct helper *helper = find(handle);
 
-    if (!helper)
+    if (!helper || helper->text != text)
         return;
     munmap(helper->memory, WINDOWER_SIZE);
     free(helper->queue);
     memset(helper, 0, sizeof *helper);
 }
+
+void DeleteKeyboardHelper(int handle) { delete(handle, 0); }
+void DeleteTextHelper(int handle) { delete(handle, 1); }
 
 static void append(struct windower_memory *memory, const char *data, size_t length)
 {
